@@ -243,7 +243,7 @@ Public Class Form1
 
         ' Standardwerte eintragen:
         Betreff_Ctrl.Text = GetSetting("SollaNix", "Sprachnachricht", "Betreff", "")
-        Output_MP3 = GetSetting("SollaNix", "Sprachnachricht", "Output_MP3", "")
+        Output_MP3 = GetSetting("SollaNix", "Sprachnachricht", "Output_MP3", "True")
         If Output_MP3 Then
             optMP3.Checked = True
             Optwma.Checked = False

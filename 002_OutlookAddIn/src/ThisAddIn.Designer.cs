@@ -116,3 +116,36 @@ namespace OutlookAddIn
         }
     }
 }
+
+namespace OutlookAddIn
+{
+    // The add-in class that the host creates with the runtime's factory.
+    public sealed partial class ThisAddIn : Microsoft.Office.Tools.Outlook.OutlookAddInBase
+    {
+        public ThisAddIn(global::Microsoft.Office.Tools.Outlook.Factory factory) :
+                base(factory)
+        {
+            Globals.Factory = factory;
+            Globals.ThisAddIn = this;
+        }
+
+        protected override global::Microsoft.Office.Tools.Ribbon.RibbonBase[] CreateRibbonObjects()
+        {
+            return new global::Microsoft.Office.Tools.Ribbon.RibbonBase[] { new Ribbon1() };
+        }
+    }
+
+    internal sealed partial class Globals
+    {
+        private static ThisAddIn _ThisAddIn;
+    }
+
+    [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+    internal sealed partial class ThisRibbonCollection : global::Microsoft.Office.Tools.Ribbon.RibbonCollectionBase
+    {
+        internal ThisRibbonCollection(global::Microsoft.Office.Tools.Ribbon.RibbonFactory factory) :
+                base(factory)
+        {
+        }
+    }
+}
