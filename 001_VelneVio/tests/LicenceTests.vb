@@ -38,13 +38,16 @@ Public Class LicenceTests
         Register_Demo()
         ' The licence file's date is German, as on the computers the recorder is made for.
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
-        Dim Coder As New Global.VelneVio.Form1()
-        File.WriteAllLines(Path.Combine(Install_Dir, "VelneVio.inf"), {
-            "AAAA" & Coder.Get_Change_Code(Date.Today.ToString("dd.MM.yyyy"), 5) & "AAAA",
-            Coder.Get_Change_Code("another computer", 5)})
-        Coder.Dispose()
-        Assert.True(Start_Recorder().IsDisposed)
-        Assert.Contains(Messages, Function(m) m.Contains("nur auf einem Computer genutzt werden"))
-        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        Try
+            Dim Coder As New Global.VelneVio.Form1()
+            File.WriteAllLines(Path.Combine(Install_Dir, "VelneVio.inf"), {
+                "AAAA" & Coder.Get_Change_Code(Date.Today.ToString("dd.MM.yyyy"), 5) & "AAAA",
+                Coder.Get_Change_Code("another computer", 5)})
+            Coder.Dispose()
+            Assert.True(Start_Recorder().IsDisposed)
+            Assert.Contains(Messages, Function(m) m.Contains("nur auf einem Computer genutzt werden"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        End Try
     End Sub
 End Class

@@ -9,7 +9,7 @@ using Microsoft.Office.Tools.Ribbon;
 
 namespace Microsoft.Office.Tools.Ribbon
 {
-    public enum RibbonControlIdType { Custom, Office }
+    public enum RibbonControlIdType { Office }
 
     public class RibbonControlId
     {
@@ -47,15 +47,11 @@ namespace Microsoft.Office.Tools.Ribbon
 
         public void PerformClick()
         {
-            if (Click != null) Click(this, new RibbonControlEventArgs(this));
+            if (Click != null) Click(this, new RibbonControlEventArgs());
         }
     }
 
-    public class RibbonControlEventArgs : EventArgs
-    {
-        public RibbonControlEventArgs(RibbonComponent control) { Control = control; }
-        public RibbonComponent Control { get; }
-    }
+    public class RibbonControlEventArgs : EventArgs { }
 
     public class RibbonUIEventArgs : EventArgs { }
 

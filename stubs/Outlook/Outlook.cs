@@ -14,7 +14,7 @@ namespace Microsoft.Office.Interop.Outlook
 {
     public enum OlItemType { olMailItem = 0 }
 
-    public enum OlImportance { olImportanceLow = 0, olImportanceNormal = 1, olImportanceHigh = 2 }
+    public enum OlImportance { olImportanceLow = 0, olImportanceNormal = 1 }
 
     public class _Application
     {
