@@ -22,14 +22,15 @@ Public Class StartupTests
     <Fact>
     Public Sub An_expired_demo_is_refused_and_offers_the_licence_key_request()
         Register_Demo(-3)
+        Dim Key_File As String = Path.Combine(Install_Dir, "VelneVio_Key_anfordern_" & Date.Today.Year & ".txt")
         Answer = Function(Text) DialogResult.No
         Assert.True(Start_Recorder().IsDisposed)
         Assert.Contains(Messages, Function(m) m.StartsWith("Die Demo-Zeit ist abgelaufen."))
         Assert.Contains("Das Programm kann nicht weiter ausgeführt werden.", Messages)
-        Assert.False(File.Exists(Path.Combine(Install_Dir, "VelneVio_Key_anfordern_" & Date.Today.Year & ".txt")))
+        Assert.False(File.Exists(Key_File))
 
         Answer = Function(Text) If(Text.StartsWith("Die Demo-Zeit"), DialogResult.Yes, DialogResult.No)
         Assert.True(Start_Recorder().IsDisposed)
-        Assert.True(File.Exists(Path.Combine(Install_Dir, "VelneVio_Key_anfordern_" & Date.Today.Year & ".txt")))
+        Assert.True(File.Exists(Key_File))
     End Sub
 End Class
