@@ -45,9 +45,9 @@ namespace OutlookAddIn
             var Sum = RegPfad + a + b;
 
             Process p = Process.Start(Sum);
-            // WaitForExit blocks the ribbon click handler, and with it the mail client's UI
-            // thread, until the recorder closes.
-            p.WaitForExit();
+            // The recorder runs on its own and calls back into the mail client, so the click
+            // returns at once; Dispose releases only the process handle.
+            p.Dispose();
         }
         private void Get_Mail_Adress_Btn_Click(object sender, RibbonControlEventArgs e)
         {
@@ -123,7 +123,7 @@ namespace OutlookAddIn
             var Sum = RegPfad + a + b;
 
             Process p = Process.Start(Sum);
-            p.WaitForExit();
+            p.Dispose();
         }
     }
 
