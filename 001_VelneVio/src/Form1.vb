@@ -302,7 +302,7 @@ Public Class Form1
             objOL.ActiveExplorer.ActiveInlineResponse.Attachments.Add(Save_Path_File_Var)
 
         End If
-        SaveSetting("SollaNix", "Sprachnachricht", "Sprache", "Deutsch")
+        SaveSetting("SollaNix", "Sprachnachricht", "Sprache", GetSetting("SollaNix", "Sprachnachricht", "Sprache", "Deutsch"))
         SaveSetting("SollaNix", "Sprachnachricht", "Letzte Sprachnachricht", Save_Path_File_Var)
         MyGlobals.Msg_Var = "Die Sprachnachricht wurde der Mail erfolgreich zugefügt" & vbCrLf & vbCrLf & "Pfad: " & Save_Path_File_Var
         Me.Close()
