@@ -40,11 +40,7 @@ namespace OutlookAddIn
             // returns null and the path becomes "\VelneVio.exe", so Process.Start
             // fails.
             string RegPfad = (string)Microsoft.Win32.Registry.GetValue(@"HKEY_CURRENT_USER\SOFTWARE\VB and VBA Program Settings\SollaNix\Sprachnachricht\", "Install_Pfad", null);
-            string a = "\\";
-            string b = "VelneVio.exe";
-            var Sum = RegPfad + a + b;
-
-            Process p = Process.Start(Sum);
+            Process p = Process.Start(RegPfad + "\\VelneVio.exe");
             // The recorder runs on its own and calls back into the mail client, so the click
             // returns at once; Dispose releases only the process handle.
             p.Dispose();
@@ -118,11 +114,7 @@ namespace OutlookAddIn
             SollaNixRegDaten1.Close();
 
             string RegPfad = (string)Microsoft.Win32.Registry.GetValue(@"HKEY_CURRENT_USER\SOFTWARE\VB and VBA Program Settings\SollaNix\Sprachnachricht\", "Install_Pfad", null);
-            string a = "\\";
-            string b = "VelneVio.exe";
-            var Sum = RegPfad + a + b;
-
-            Process p = Process.Start(Sum);
+            Process p = Process.Start(RegPfad + "\\VelneVio.exe");
             p.Dispose();
         }
     }
