@@ -4,7 +4,7 @@ Imports VelneVio.Module1.MyGlobals
 
 Public Class Konfiguration
     Private Install_Pfad_Var As String
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Konfiguration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Setting the text raises SelectedValueChanged, but the handler does nothing while the
         ' text equals Sprache_Val.
         Sprache_Ctrl.Text = Sprache_Val
@@ -108,11 +108,9 @@ Public Class Konfiguration
     End Sub
 
     Private Sub Sprache_Ctrl_SelectedValueChanged(sender As Object, e As EventArgs) Handles Sprache_Ctrl.SelectedValueChanged
-        Dim TempVar As String
-        TempVar = Sprache_Val
         ' Saves and reports only a real change. The labels of this open dialog keep their language
         ' until the next Load.
-        If Not TempVar = Sprache_Ctrl.Text Then
+        If Not Sprache_Val = Sprache_Ctrl.Text Then
             SaveSetting("SollaNix", "Sprachnachricht", "Sprache", Sprache_Ctrl.Text)
             Sprache_Val = Sprache_Ctrl.Text
             If Sprache_Val = "English" Then
