@@ -63,7 +63,7 @@ Public Class Form1
 
         AxAudioCapture1.SetWaveWndStyle(AudioEnum.enWaveTrans)
 
-        Dim x, y, Breite, Hoehe As VariantType  ' Hilfsvariable
+        Dim x, y, Breite, Hoehe As Integer  ' Hilfsvariable
 
         ' Fensterposition festlegen
         'Abfrage ob numerischer Wert
